@@ -1,0 +1,21 @@
+BUTT.SP Español
+   3  Salir;
+   4  Guardar;
+   6  Probar;
+   7  Pantalla;
+   8  Registro;
+   9  Cargar;
+  10  Volver;
+  11  Volver;
+  12  Copiar;
+  13  Imprimir;
+  14  Iniciar;
+  15  Parar;
+  16  Puntero;
+  17  Acercar;
+  18  Alejar;
+  19  Zoom X;
+  20  Zoom XY;
+  33  Manual;
+  35  Cambiar;
+  38  Administrador;
