@@ -430,7 +430,7 @@ error_Renamed:
             System.Windows.Forms.Application.DoEvents()
             'Messgerät deaktivieren und Pseudomesswerte einsetzen:
             Dim LineStringW, LineStringAV As String
-            If Text5.Text = "_FDV.DAT" Then                             'UKW = FDV  E-Feldstärke Frequenzenbereich
+            If Text5.Text = "_FAV.DAT" Then                             'FAV = E-Feldstärke
                 ' The value is formatted with "0.00" and then any decimal comma is turned into a
                 ' point, because Val reads only "." as the decimal separator.
                 LineStringW = Replace(Format(CSng(30! * Math.Round(3.5 + Rnd() * 3, 1)), "0.00"), ",", ".") ' E in Volt/m 

@@ -48,6 +48,7 @@ Public Class FRMFM4_W
 
         wechsel_FM4 = 1
         moduswechsel_FM4 = True
+        SNGültig()
 
     End Sub
     Private Sub CMDTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDTest.Click
