@@ -104,6 +104,12 @@ Public Class FRMFM4_DA
         Printer.DefaultPageSettings.Landscape = True
         Printer.Print()
     End Sub
+    Private Sub Printer_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Printer.PrintPage
+        ' Prints the picture that CopyPicture has just put on the clipboard, at its own size.
+        If Not Clipboard.ContainsImage Then Exit Sub
+        Dim imagePrinter As Image = Clipboard.GetImage
+        e.Graphics.DrawImage(imagePrinter, New Rectangle(e.MarginBounds.Left, e.MarginBounds.Top, imagePrinter.Width, imagePrinter.Height))
+    End Sub
 
     Private Sub PicSkalaR_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicSkalaR.Paint
 

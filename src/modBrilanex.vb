@@ -323,28 +323,16 @@ L1:
     End Function
 
     Public Sub CopyPicture(ByVal pic As System.Windows.Forms.PictureBox)
-        Dim hDC As Integer
-        Dim tmpDC As Integer
-        Dim tmpBmp As Integer
-        Dim tmpOldBmp As Integer
         Dim w As Integer
         Dim h As Integer
         w = pic.Width
         h = pic.Height
-        hDC = GetDC(pic.Handle.ToInt32)
-        tmpDC = CreateCompatibleDC(hDC)
-        tmpBmp = CreateCompatibleBitmap(hDC, w, h)
-        ' The bitmap must be selected into the memory DC before BitBlt can draw into it.
-        tmpOldBmp = SelectObject(tmpDC, tmpBmp)
-        BitBlt(tmpDC, 0, 0, w, h, hDC, 0, 0, SRCCopy)
-        OpenClipboard(pic.Handle.ToInt32)
-        EmptyClipboard()
-        ' After SetClipboardData succeeds, the system owns tmpBmp.
-        SetClipboardData(CF_Bitmap, tmpBmp)
-        CloseClipboard()
-        DeleteObject(SelectObject(hDC, tmpOldBmp))
-        DeleteDC(tmpDC)
-        ReleaseDC(pic.Handle.ToInt32, hDC)
+        ' Takes the box's area as it stands on the screen, with every control drawn over it.
+        Dim tmpBmp As New Bitmap(w, h)
+        Using g As Graphics = Graphics.FromImage(tmpBmp)
+            g.CopyFromScreen(pic.PointToScreen(Point.Empty), Point.Empty, New Size(w, h))
+        End Using
+        Clipboard.SetImage(tmpBmp)
     End Sub
     ''' <summary>
     ''' nLen is clamped to the text length. A negative nLen makes Substring throw.
