@@ -1,0 +1,139 @@
+Imports VELVOVIO.My
+
+<Collection("Program")>
+Public Class RecordingTests
+
+    <Fact>
+    Public Sub Testen_InDemoShowsTheHintsAndZurueckEnablesTheMeasurements()
+        OnUi(Sub()
+                 StartInGerman()
+                 Dim panel As FRMFM4 = MyProject.Forms.FRMFM4
+                 Assert.False(panel.CMDD.Enabled)
+                 panel.CMDTest.PerformClick()
+                 Dim test As FRMFM4_W = MyProject.Forms.FRMFM4_W
+                 Assert.Equal("DEMO", serial)
+                 test.CMDTest.PerformClick()
+                 Assert.Equal(spFM4(19), test.LBLMessage.Text)
+                 Assert.Equal(spFM4(20), test.LBLMessage2.Text)
+                 test.CMDZurück.PerformClick()
+                 Assert.True(panel.CMDD.Enabled And panel.CMDDA.Enabled And panel.CMDA.Enabled And panel.CMDAA.Enabled)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Display_ShowsValuesPeaksAndColoursSavesThemAndDisplayLadenShowsThemAgain()
+        Dim folder As String = NewFolder()
+        OnUi(Sub()
+                 StartInGerman()
+                 MyProject.Forms.FRMFM4.CMDD.Enabled = True
+                 MyProject.Forms.FRMFM4.CMDD.PerformClick()
+                 Dim display As FRMFM4_D = MyProject.Forms.FRMFM4_D
+                 display.CMDStart.PerformClick()
+                 Wait(1300)
+                 Assert.StartsWith("S =", display.LBLW.Text)
+                 Assert.StartsWith("Sm =", display.LBLWm.Text)
+                 Dim s As Double = Val(Replace(display.LBLW.Text, "S =", ""))
+                 Assert.True(Val(display.LBLWMaxA.Text) >= s)
+                 Assert.Equal(FindACol(9, Val(display.LBLWMaxA.Text) * 380 / 5000), display.LBLACol.BackColor)
+                 display.CMDWechsel.PerformClick()
+                 Wait(1300)
+                 Assert.StartsWith("E =", display.LBLW.Text)
+                 Assert.Equal("_FDV.DSP", display.Text5.Text)
+                 display.CMDStop.PerformClick()
+                 Assert.StartsWith(spFM4(89), display.LBLEnde.Text)
+                 display.TXTMessort.Text = "Halle 3"
+                 ' A name with the other quantity's suffix is saved under the current one.
+                 Answer(display.SaveFileDialog1, folder & "/Mess1_FDW.DSP")
+                 display.CMDSpeichern.PerformClick()
+                 Dim lines As String() = IO.File.ReadAllLines(folder & "/Mess1_FDV.DSP")
+                 Assert.True(IO.File.Exists(folder & "/Mess1_FDV.JPG"))
+                 Assert.Equal({display.LBLW.Text, display.LBLWm.Text, display.LBLWMaxA.Text, display.LBLWmMaxA.Text,
+                               display.LBLBeginn.Text, display.LBLEnde.Text, "Halle 3", "Halle 3", "0", "0", "0"}, lines)
+                 display.CMDZurück.PerformClick()
+
+                 Dim loaded As FRMFM4_DA = MyProject.Forms.FRMFM4_DA
+                 Answer(loaded.OpenFileDialog1, folder & "/Mess1_FDV.DSP")
+                 MyProject.Forms.FRMFM4.CMDDA.PerformClick()
+                 Assert.Equal(lines(0), loaded.LBLW.Text)
+                 Assert.Equal(lines(3), loaded.LBLWmMaxA.Text)
+                 Assert.Equal(lines(5), loaded.LBLEnde.Text)
+                 Assert.Equal("Halle 3", loaded.TXTMessort.Text)
+                 Assert.Equal("_FDV.DSP", loaded.Text5.Text)
+                 Assert.Equal(FindACol(9, Val(lines(2)) * 380 / 5000), loaded.LBLACol.BackColor)
+                 loaded.CMDZurück.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Aufzeichnung_ChartsSamplesSavesThemAndLadenChartsThemAgain()
+        Dim folder As String = NewFolder()
+        OnUi(Sub()
+                 StartInGerman()
+                 MyProject.Forms.FRMFM4.CMDA.Enabled = True
+                 MyProject.Forms.FRMFM4.CMDA.PerformClick()
+                 Dim recording As FRMFM4_A = MyProject.Forms.FRMFM4_A
+                 recording.TXTMessort.Text = "Dach"
+                 recording.CMDStart.PerformClick()
+                 Wait(3500)
+                 Assert.True(dataSeries1(UBound(dataSeries1)) > 0)
+                 Assert.True(HasColour(recording.ChartViewer1.Image, Color.FromArgb(255, 0, 0)))
+                 recording.CMDStop.PerformClick()
+                 Answer(recording.SaveFileDialog1, folder & "/Rec1")
+                 recording.CMDSpeichern.PerformClick()
+                 Dim lines As String() = IO.File.ReadAllLines(folder & "/Rec1_FAW.DAT")
+                 Assert.True(IO.File.Exists(folder & "/Rec1_FAW.JPG"))
+                 Assert.StartsWith(spFM4(50) & vbTab & spFM4(39), lines(0))
+                 Assert.Equal(spFM4(54) & vbTab & "Dach", lines(4))
+                 Assert.Contains("S" & vbTab & "Sm", lines(14))
+                 Assert.True(lines.Length >= 17)
+                 Dim row As String() = lines(lines.Length - 1).Split(vbTab)
+                 Assert.True(Val(row(1)) > 0 AndAlso Val(row(2)) > 0)
+                 recording.CMDZurück.PerformClick()
+
+                 Dim loaded As FRMFM4_AA = MyProject.Forms.FRMFM4_AA
+                 Answer(loaded.OpenFileDialog1, folder & "/Rec1_FAW.DAT")
+                 MyProject.Forms.FRMFM4.CMDAA.Enabled = True
+                 MyProject.Forms.FRMFM4.CMDAA.PerformClick()
+                 Assert.Equal("Dach", loaded.TXTMessort.Text)
+                 Dim samples As Double() = GetType(FRMFM4_AA).GetField("dataSeries1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(loaded)
+                 Assert.Equal(lines.Length - 15, samples.Length)
+                 Assert.True(HasColour(loaded.ChartViewer1.Image, Color.FromArgb(255, 0, 0)))
+                 loaded.CMDZurück.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AlarmThreshold_TakesDigitsOnePointAndALeadingMinus()
+        OnUi(Sub()
+                 StartInGerman()
+                 MyProject.Forms.FRMFM4.CMDA.Enabled = True
+                 MyProject.Forms.FRMFM4.CMDA.PerformClick()
+                 Dim box As TextBox = MyProject.Forms.FRMFM4_A.TXTAlarmThreshold
+                 Dim typed = Function(text As String, key As Char) As Boolean
+                                 box.Text = text
+                                 Dim e As New KeyPressEventArgs(key)
+                                 CallPrivate(MyProject.Forms.FRMFM4_A, "TXTAlarmThreshold_KeyPress", box, e)
+                                 Return Not e.Handled
+                             End Function
+                 Assert.True(typed("12", "7"c))
+                 Assert.True(typed("12", "."c))
+                 Assert.False(typed("1.2", "."c))
+                 Assert.True(typed("", "-"c))
+                 Assert.False(typed("12", "-"c))
+                 Assert.False(typed("-", "-"c))
+                 Assert.False(typed("12", "a"c))
+                 Assert.True(typed("12", ChrW(8)))
+                 MyProject.Forms.FRMFM4_A.CMDZurück.PerformClick()
+             End Sub)
+    End Sub
+
+    Private Shared Function HasColour(image As Image, colour As Color) As Boolean
+        Dim bmp As New Bitmap(image)
+        For x As Integer = 0 To bmp.Width - 1
+            For y As Integer = 0 To bmp.Height - 1
+                If bmp.GetPixel(x, y).ToArgb() = colour.ToArgb() Then Return True
+            Next
+        Next
+        Return False
+    End Function
+End Class
