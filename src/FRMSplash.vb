@@ -50,6 +50,9 @@ L0:
         If My.Computer.FileSystem.FileExists(AppPath & "\Sprache\IT\FM4.IT") Then CMDSpracheIT.Enabled = True
 
     End Sub
+    Private Sub FRMSplash_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        RestackControls(Me)
+    End Sub
     '**********************************************************************
     Private Function GetVolumeSN(ByVal strDrive As String) As String
         Dim fso As Object

@@ -335,6 +335,16 @@ L1:
         Clipboard.SetImage(tmpBmp)
     End Sub
     ''' <summary>
+    ''' Stacks the form's controls in the order of its Controls list, first on top, as the designer
+    ''' means them. Mono leaves a hidden or empty control on top when the window is made and stacks the
+    ''' ones after it above the earlier ones, so a backmost picture can hide the labels over it.
+    ''' </summary>
+    Public Sub RestackControls(ByVal f As Form)
+        For i As Integer = f.Controls.Count - 1 To 0 Step -1
+            f.Controls(f.Controls.Count - 1).BringToFront()
+        Next
+    End Sub
+    ''' <summary>
     ''' nLen is clamped to the text length. A negative nLen makes Substring throw.
     ''' </summary>
     Public Function LeftS(ByVal sText As String, ByVal nLen As Integer) As String
