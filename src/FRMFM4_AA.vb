@@ -292,9 +292,9 @@ L0:
         Dim noOfPoints As Integer = endIndex - startIndex + 1
 
         ' Extract the visible data into new arrays.
-        Dim viewPortTimeStamps(noOfPoints) As Date
-        Dim viewPortDataSeries1(noOfPoints) As Double
-        Dim viewPortDataSeries2(noOfPoints) As Double
+        Dim viewPortTimeStamps(noOfPoints - 1) As Date
+        Dim viewPortDataSeries1(noOfPoints - 1) As Double
+        Dim viewPortDataSeries2(noOfPoints - 1) As Double
         Array.Copy(timeStamps, startIndex, viewPortTimeStamps, 0, noOfPoints)
         Array.Copy(dataSeries1, startIndex, viewPortDataSeries1, 0, noOfPoints)
         Array.Copy(dataSeries2, startIndex, viewPortDataSeries2, 0, noOfPoints)
