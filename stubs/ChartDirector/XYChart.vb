@@ -462,17 +462,17 @@ Namespace Global.ChartDirector
                 Dim values As Double() = dataSet.Item1
                 If values Is Nothing Then Continue For
                 Using pen As New Pen(Chart.ToColor(dataSet.Item2), layer.LineWidth)
-                    Dim previous As PointF? = Nothing
+                    Dim hasPrevious As Boolean = False
                     Dim previousX, previousY As Double
                     For i As Integer = 0 To Math.Min(values.Length, layer.XData.Length) - 1
                         Dim px As Double = area.Left + (layer.XData(i).Ticks - fromTicks) / (toTicks - fromTicks) * area.Width
                         Dim py As Double = PixelY(area, values(i))
                         If Double.IsNaN(py) OrElse Double.IsInfinity(py) Then
-                            previous = Nothing
+                            hasPrevious = False
                             Continue For
                         End If
-                        If previous.HasValue Then DrawClippedLine(g, pen, previousX, previousY, px, py, area)
-                        previous = New PointF(CSng(px), CSng(py))
+                        If hasPrevious Then DrawClippedLine(g, pen, previousX, previousY, px, py, area)
+                        hasPrevious = True
                         previousX = px : previousY = py
                     Next
                 End Using
