@@ -4,10 +4,8 @@
 Namespace Global.System.Management
 
     Public Class ManagementObjectSearcher
-        Private ReadOnly queryString As String
-
+        ' Every query is answered alike, so the query text is not kept.
         Public Sub New(queryString As String)
-            Me.queryString = queryString
         End Sub
 
         Public Function [Get]() As ManagementObject()
