@@ -335,7 +335,7 @@ error_Renamed:
             ' The JPG is written only if CopyPicture left an image on the clipboard.
             If Clipboard.ContainsImage Then
                 Dim bmp As Bitmap = Clipboard.GetImage()
-                bmp.Save(DateiPic, System.Drawing.Imaging.ImageFormat.Jpeg)
+                bmp.Save(DateiPic.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
             AufzeichnungSpeichern(NULL & Strings.Left(Text5.Text, 4))
         End If

@@ -249,7 +249,7 @@ L2:
         With SaveFileDialog1
             .FileName = ""
             .Title = spFM4(61)
-            .InitialDirectory = App7Path + "\Aufzeichnungen"
+            .InitialDirectory = App7Path + "\Aufzeichnung"
             .Filter = "*.DSP|*.DSP"
         End With
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -265,7 +265,7 @@ L2:
             CopyPicture(PicPrinter)
             ' The record is written only when the clipboard holds an image after CopyPicture.
             If Clipboard.ContainsImage Then
-                DirectCast(Clipboard.GetImage, Bitmap).Save(d1, Imaging.ImageFormat.Jpeg)
+                DirectCast(Clipboard.GetImage, Bitmap).Save(d1.Replace("\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Jpeg)
                 AufzeichnungSpeichern(Auf)
             End If
         End If

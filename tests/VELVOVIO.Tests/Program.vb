@@ -76,15 +76,19 @@ Friend Module Program
         Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     End Function
 
-    ''' <summary>Answers the next file dialog as a user would: types the path and presses OK.</summary>
-    Sub Answer(dialog As FileDialog, path As String)
+    ''' <summary>
+    ''' Answers the next file dialog as a user with no earlier dialogs would: types the name and presses OK.
+    ''' Mono's dialog opens in the folder it remembers when its start folder is missing, so that is an empty one.
+    ''' </summary>
+    Sub Answer(dialog As FileDialog, name As String)
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(FileDialog).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", NewFolder()})
         Dim timer As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
                                    Dim form As Form = GetType(FileDialog).GetField("form", flags).GetValue(dialog)
                                    If form Is Nothing OrElse Not form.Visible Then Return
                                    timer.Stop()
-                                   DirectCast(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
+                                   DirectCast(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = name
                                    DirectCast(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
                                End Sub
         timer.Start()

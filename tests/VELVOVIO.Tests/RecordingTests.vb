@@ -2,6 +2,10 @@ Imports VELVOVIO.My
 
 <Collection("Program")>
 Public Class RecordingTests
+    Implements IDisposable
+
+    ''' <summary>The name that a test types into the program's save dialogs; Dispose deletes what was saved under it.</summary>
+    Private ReadOnly name As String = "Test" & Guid.NewGuid().ToString("N")
 
     <Fact>
     Public Sub Testen_InDemoShowsTheHintsAndZurueckEnablesTheMeasurements()
@@ -22,7 +26,6 @@ Public Class RecordingTests
 
     <Fact>
     Public Sub Display_ShowsValuesPeaksAndColoursSavesThemAndDisplayLadenShowsThemAgain()
-        Dim folder As String = NewFolder()
         OnUi(Sub()
                  StartInGerman()
                  MyProject.Forms.FRMFM4.CMDD.Enabled = True
@@ -43,16 +46,16 @@ Public Class RecordingTests
                  Assert.StartsWith(spFM4(89), display.LBLEnde.Text)
                  display.TXTMessort.Text = "Halle 3"
                  ' A name with the other quantity's suffix is saved under the current one.
-                 Answer(display.SaveFileDialog1, folder & "/Mess1_FDW.DSP")
+                 Answer(display.SaveFileDialog1, name & "_FDW.DSP")
                  display.CMDSpeichern.PerformClick()
-                 Dim lines As String() = IO.File.ReadAllLines(folder & "/Mess1_FDV.DSP")
-                 Assert.True(IO.File.Exists(folder & "/Mess1_FDV.JPG"))
+                 Dim lines As String() = IO.File.ReadAllLines(App7ProjPath & "/" & name & "_FDV.DSP")
+                 Assert.True(HasColour(Saved("_FDV.JPG"), Color.Black))
                  Assert.Equal({display.LBLW.Text, display.LBLWm.Text, display.LBLWMaxA.Text, display.LBLWmMaxA.Text,
                                display.LBLBeginn.Text, display.LBLEnde.Text, "Halle 3", "Halle 3", "0", "0", "0"}, lines)
                  display.CMDZurück.PerformClick()
 
                  Dim loaded As FRMFM4_DA = MyProject.Forms.FRMFM4_DA
-                 Answer(loaded.OpenFileDialog1, folder & "/Mess1_FDV.DSP")
+                 Answer(loaded.OpenFileDialog1, name & "_FDV.DSP")
                  MyProject.Forms.FRMFM4.CMDDA.PerformClick()
                  Assert.Equal(lines(0), loaded.LBLW.Text)
                  Assert.Equal(lines(3), loaded.LBLWmMaxA.Text)
@@ -66,7 +69,6 @@ Public Class RecordingTests
 
     <Fact>
     Public Sub Aufzeichnung_ChartsSamplesSavesThemAndLadenChartsThemAgain()
-        Dim folder As String = NewFolder()
         OnUi(Sub()
                  StartInGerman()
                  MyProject.Forms.FRMFM4.CMDA.Enabled = True
@@ -78,10 +80,10 @@ Public Class RecordingTests
                  Assert.True(dataSeries1(UBound(dataSeries1)) > 0)
                  Assert.True(HasColour(recording.ChartViewer1.Image, Color.FromArgb(255, 0, 0)))
                  recording.CMDStop.PerformClick()
-                 Answer(recording.SaveFileDialog1, folder & "/Rec1")
+                 Answer(recording.SaveFileDialog1, name)
                  recording.CMDSpeichern.PerformClick()
-                 Dim lines As String() = IO.File.ReadAllLines(folder & "/Rec1_FAW.DAT")
-                 Assert.True(IO.File.Exists(folder & "/Rec1_FAW.JPG"))
+                 Dim lines As String() = IO.File.ReadAllLines(App7ProjPath & "/" & name & "_FAW.DAT")
+                 Assert.True(HasColour(Saved("_FAW.JPG"), Color.FromArgb(255, 0, 0)))
                  Assert.StartsWith(spFM4(50) & vbTab & spFM4(39), lines(0))
                  Assert.Equal(spFM4(54) & vbTab & "Dach", lines(4))
                  Assert.Contains("S" & vbTab & "Sm", lines(14))
@@ -91,7 +93,7 @@ Public Class RecordingTests
                  recording.CMDZurück.PerformClick()
 
                  Dim loaded As FRMFM4_AA = MyProject.Forms.FRMFM4_AA
-                 Answer(loaded.OpenFileDialog1, folder & "/Rec1_FAW.DAT")
+                 Answer(loaded.OpenFileDialog1, name & "_FAW.DAT")
                  MyProject.Forms.FRMFM4.CMDAA.Enabled = True
                  MyProject.Forms.FRMFM4.CMDAA.PerformClick()
                  Assert.Equal("Dach", loaded.TXTMessort.Text)
@@ -127,11 +129,24 @@ Public Class RecordingTests
              End Sub)
     End Sub
 
+    ''' <summary>Reads a picture that the test saved in the program's Aufzeichnung folder.</summary>
+    Private Function Saved(suffix As String) As Image
+        Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(App7ProjPath & "/" & name & suffix)))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each file In IO.Directory.GetFiles(App7ProjPath, name & "*")
+            IO.File.Delete(file)
+        Next
+    End Sub
+
+    ''' <summary>Whether a pixel lies within 40 of the colour, summed over red, green and blue, so that a JPEG's shades count.</summary>
     Private Shared Function HasColour(image As Image, colour As Color) As Boolean
         Dim bmp As New Bitmap(image)
         For x As Integer = 0 To bmp.Width - 1
             For y As Integer = 0 To bmp.Height - 1
-                If bmp.GetPixel(x, y).ToArgb() = colour.ToArgb() Then Return True
+                Dim pixel As Color = bmp.GetPixel(x, y)
+                If Math.Abs(pixel.R - CInt(colour.R)) + Math.Abs(pixel.G - CInt(colour.G)) + Math.Abs(pixel.B - CInt(colour.B)) <= 40 Then Return True
             Next
         Next
         Return False
