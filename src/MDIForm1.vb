@@ -50,6 +50,10 @@ Public Class MDIForm1
         ToolStripStatusLabel1.Text = Trim(Date.Now)
     End Sub
 
+    Private Sub MDIForm1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        RestackControls(Me)
+    End Sub
+
     Private Sub MDIForm1_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
         If ActiveMdiChild IsNot Nothing Then RestackControls(ActiveMdiChild)
     End Sub

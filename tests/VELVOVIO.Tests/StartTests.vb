@@ -103,7 +103,7 @@ Public Class StartTests
                  StartInGerman()
                  Dim main As MDIForm1 = MyProject.Forms.MDIForm1
                  Assert.Equal("FM4 [" & spFM4(101) & "]", main.Text)
-                 Assert.StartsWith("Version ", main.LBLVersion.Text)
+                 Assert.Equal(MyProject.Forms.FRMSplash.LBLVersion.Text, main.LBLVersion.Text)
                  main.ToolStripStatusLabel1.Text = ""
                  Wait(1300)
                  Assert.InRange(Date.Now - CDate(main.ToolStripStatusLabel1.Text), TimeSpan.Zero, TimeSpan.FromSeconds(2))
