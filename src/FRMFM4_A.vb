@@ -10,7 +10,7 @@ Public Class FRMFM4_A
     Dim icheck As Boolean = True
     Dim Wert, Wertm As Single
     ''' <summary>
-    ''' This is set once when the form is created and only advances afterwards.
+    ''' Start sets it to the current time; the chart tick then advances it.
     ''' </summary>
     Dim nextDataTime As DateTime = DateTime.Now
 
@@ -127,7 +127,7 @@ Public Class FRMFM4_A
 
                 End If
 
-                Dim fvWarnung As Double = TXTAlarmThreshold.Text
+                Dim fvWarnung As Double = Val(TXTAlarmThreshold.Text)
 
                 Dim m As Mark
                 If Text5.Text = "_FAW.DAT" Then
@@ -147,8 +147,8 @@ Public Class FRMFM4_A
                 ' ChartDirector treats &HFF000000 as transparent. The band between a data line and
                 ' the threshold is therefore filled in translucent red only where the data lies
                 ' above the threshold.
+                c.addInterLineLayer(layer.getLine(0), m.getLine(), &H80FF8888, &HFF000000)
                 c.addInterLineLayer(layer.getLine(1), m.getLine(), &H80FF8888, &HFF000000)
-                c.addInterLineLayer(layer.getLine(2), m.getLine(), &H80FF8888, &HFF000000)
 
             End If
         End If
@@ -220,6 +220,7 @@ Public Class FRMFM4_A
         dauer = Val(CMBADauer.SelectedItem) * 60              ' Anzahl der aufzunehmenden Sekunden
         startDateTime = nextDateTime            ' Datum und Zeit des Messbeginns
         StartZeit = Now                         ' Datum und Zeit des Messbeginns 
+        nextDataTime = DateTime.Now
         LBLZeit1.Text = StartZeit               'Startzeit merken 
         LBLZeit2.Text = 0                       'je Sekunde +1
         InitAufzeichnung()
@@ -616,9 +617,7 @@ error_Renamed:
         End If
 
         ' One sample is pushed per elapsed interval, all carrying the current values, so late
-        ' ticks do not stretch the time axis. nextDataTime is set only when the form is created.
-        ' If the form stood open for 10 minutes before Start at 1000 ms, the first tick loops
-        ' about 600 times.
+        ' ticks do not stretch the time axis. Start sets nextDataTime to the start time.
         While (nextDataTime < DateTime.Now)
             P = nextDateTime - Int(nextDateTime / (30 * 60)) * (30 * 60)
             dataY1 = 0.0

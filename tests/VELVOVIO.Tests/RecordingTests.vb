@@ -79,6 +79,8 @@ Public Class RecordingTests
                  Wait(3500)
                  Assert.True(dataSeries1(UBound(dataSeries1)) > 0)
                  Assert.True(HasColour(recording.ChartViewer1.Image, Color.FromArgb(255, 0, 0)))
+                 ' Clearing the threshold redraws the chart, and an empty box reads as 0.
+                 recording.TXTAlarmThreshold.Text = ""
                  recording.CMDStop.PerformClick()
                  Answer(recording.SaveFileDialog1, name)
                  recording.CMDSpeichern.PerformClick()
