@@ -266,6 +266,8 @@ L0:
 
         Loop
 L0:
+        ' A row that failed to parse is not counted.
+        If Err.Number <> 0 And i > 0 Then i -= 1
         ipx = i : ipxx = i
         FileClose(31)
     End Sub
@@ -282,12 +284,12 @@ L0:
         Dim startIndex As Integer = Array.BinarySearch(timeStamps, viewPortStartDate)
         ' A negative result is the complement of the next larger index; stepping one back keeps
         ' the sample before the start so the line enters from the left edge.
-        If (startIndex < 0) Then startIndex = Not (startIndex) - 1
+        If (startIndex < 0) Then startIndex = (Not startIndex) - 1
 
         Dim endIndex As Integer = Array.BinarySearch(timeStamps, viewPortEndDate)
         ' The end takes the next larger sample, clamped to the last index, so the line reaches the
         ' right edge.
-        If (endIndex < 0) Then endIndex = IIf(Not (endIndex) < timeStamps.Length, Not (endIndex), timeStamps.Length - 1)
+        If (endIndex < 0) Then endIndex = IIf((Not endIndex) < timeStamps.Length, Not endIndex, timeStamps.Length - 1)
 
         Dim noOfPoints As Integer = endIndex - startIndex + 1
 

@@ -131,6 +131,55 @@ Public Class RecordingTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Laden_SkipsARowThatDoesNotParse()
+        OnUi(Sub()
+                 Dim loaded As FRMFM4_AA = LoadRecording(90, 1, vbCrLf)
+                 Dim times As Date() = GetType(FRMFM4_AA).GetField("timeStamps", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(loaded)
+                 Assert.Equal(90, times.Length)
+                 Assert.Equal(New Date(2026, 12, 15, 14, 1, 30), times(89))
+                 loaded.CMDZurück.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Laden_ChartsFromTheSampleBeforeTheViewToTheSampleAfterIt()
+        OnUi(Sub()
+                 Dim loaded As FRMFM4_AA = LoadRecording(200, 2, "")
+                 ' The samples lie 2 s apart over 398 s; the view from 101 s to 221 s starts and ends between two of them.
+                 loaded.ChartViewer1.ViewPortLeft = 101 / 398
+                 loaded.ChartViewer1.ViewPortWidth = 120 / 398
+                 loaded.ChartViewer1.updateViewPort(True, False)
+                 Dim layers As IList = GetType(ChartDirector.XYChart).GetField("layers", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(loaded.ChartViewer1.Chart)
+                 Dim shown As Date() = DirectCast(layers(0), ChartDirector.LineLayer).XData
+                 Assert.Equal(New Date(2026, 12, 15, 14, 1, 41), shown.First())
+                 Assert.Equal(New Date(2026, 12, 15, 14, 3, 43), shown.Last())
+                 loaded.CMDZurück.PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Writes a recording as Aufzeichnung saves it, with samples from 14:00:01 the given seconds apart and the given text
+    ''' after the last row, and opens it with Laden.
+    ''' </summary>
+    Private Function LoadRecording(samples As Integer, seconds As Integer, tail As String) As FRMFM4_AA
+        StartInGerman()
+        Dim start As New Date(2026, 12, 15, 14, 0, 0)
+        Dim lines As New List(Of String) From {
+            spFM4(50) & vbTab & spFM4(39), spFM4(51) & vbTab & CStr(start), spFM4(52) & vbTab & samples,
+            spFM4(53) & vbTab, spFM4(54) & vbTab, spFM4(55) & vbTab, "-------------", spFM4(56) & vbTab, spFM4(57) & vbTab,
+            "-------------", "", spFM4(58) & vbTab & samples, spFM4(59) & vbTab & "-", "", vbTab & "S" & vbTab & "Sm"}
+        For i As Integer = 0 To samples - 1
+            lines.Add(Format(start.AddSeconds(1 + i * seconds), "HH:mm:ss") & vbTab & (30 + i Mod 5) & ".00" & vbTab & "3.00")
+        Next
+        IO.File.WriteAllText(App7ProjPath & "/" & name & "_FAW.DAT", String.Join(vbCrLf, lines) & vbCrLf & tail)
+        Dim loaded As FRMFM4_AA = MyProject.Forms.FRMFM4_AA
+        Answer(loaded.OpenFileDialog1, name & "_FAW.DAT")
+        MyProject.Forms.FRMFM4.CMDAA.Enabled = True
+        MyProject.Forms.FRMFM4.CMDAA.PerformClick()
+        Return loaded
+    End Function
+
     ''' <summary>Reads a picture that the test saved in the program's Aufzeichnung folder.</summary>
     Private Function Saved(suffix As String) As Image
         Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(App7ProjPath & "/" & name & suffix)))
