@@ -164,15 +164,17 @@ Public Class FRMFM4_A
         CMDStop.Select()
 
         ' Index 0 is test mode without a device; every other item is used directly as the port
-        ' name.
+        ' name. A port that cannot be opened is reported, and the recording does not start.
+        On Error GoTo error_Renamed
         If FRMFM4.CMBMesstyp.SelectedIndex > 0 Then                 'Sonden ab Index 1 = "COM1" 
 
             If SerialPort1.IsOpen = True Then
-                RemoveHandler SerialPort1.DataReceived, AddressOf CMDStart_Click
+                RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
                 Pause _
                     (0.1!) ' .01 geht gerde noch beim Start, Pause vermeidet einen großteil der Fehler beim Reconnect des FM4G io-Boards
                 System.Windows.Forms.Application.DoEvents()
                 SerialPort1.Close()
+                AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             End If
 
             If SerialPort1.IsOpen = False Then
@@ -242,7 +244,9 @@ Public Class FRMFM4_A
 
         TMRDataRate.Enabled = True              'Timer_Messrate ein 
         TMRChartUpdate.Enabled = True           'Timer_Messfrequenz ein 
-
+        Exit Sub
+error_Renamed:
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub CMDStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMDStop.Click
@@ -255,11 +259,12 @@ Public Class FRMFM4_A
         CMDWechsel.Enabled = False
 
         If SerialPort1.IsOpen Then
-            RemoveHandler SerialPort1.DataReceived, AddressOf CMDStart_Click
+            RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             Pause _
                 (0.1!) ' .01 geht gerde noch beim Start, Pause vermeidet einen großteil der Fehler beim Reconnect des FM4G io-Boards
             System.Windows.Forms.Application.DoEvents()
             SerialPort1.Close()
+            AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
 
 ' The label is reached on both paths, so file 30 is closed whether or not an error occurred.
@@ -606,11 +611,12 @@ error_Renamed:
             System.Windows.Forms.Application.DoEvents()
 
             If SerialPort1.IsOpen Then
-                RemoveHandler SerialPort1.DataReceived, AddressOf CMDStart_Click
+                RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
                 Pause _
                     (0.1!) ' .01 geht gerde noch beim Start, Pause vermeidet einen großteil der Fehler beim Reconnect des FM4G io-Boards
                 System.Windows.Forms.Application.DoEvents()
                 SerialPort1.Close()
+                AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             End If
             System.Windows.Forms.Application.DoEvents()
             Exit Sub
@@ -654,11 +660,12 @@ error_Renamed:
         TMRChartUpdate.Enabled = False                  'Timer_Messfrequenz aus 
         CMDWechsel.Enabled = False
         If SerialPort1.IsOpen Then
-            RemoveHandler SerialPort1.DataReceived, AddressOf CMDStart_Click
+            RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             Pause _
                 (0.1!) ' .01 geht gerde noch beim Start, Pause vermeidet einen großteil der Fehler beim Reconnect des FM4G io-Boards
             System.Windows.Forms.Application.DoEvents()
             SerialPort1.Close()
+            AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
 
     End Sub

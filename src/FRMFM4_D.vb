@@ -159,7 +159,7 @@ L0:
         im = 0
         nz = 0
         ' The timer is running before the port is opened. If opening fails, the handler jumps to
-        ' L2 and the displays are not reset.
+        ' L2, which stops it again and shows the error.
         TMRWerte.Enabled = True
         CMDWechsel.Enabled = True
         CMDStop.Select()
@@ -167,10 +167,11 @@ L0:
         ' PortName cannot be set while the port is open, so it is closed first. The 9600 baud set
         ' below replaces the designer's 2400.
         If SerialPort1.IsOpen = True Then
-            RemoveHandler SerialPort1.DataReceived, AddressOf CMDStart_Click
+            RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             Pause(0.1)
             Application.DoEvents()
             SerialPort1.Close()
+            AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
         If FRMFM4.CMBMesstyp.SelectedIndex > 0 Then
             If SerialPort1.IsOpen = False Then
@@ -220,6 +221,9 @@ L0:
         Exit Sub
         Resume Next
 L2:
+        TMRWerte.Enabled = False
+        CMDWechsel.Enabled = False
+        MsgBox(Err.Description)
     End Sub
     Private Sub CMDStop_Click(sender As Object, e As EventArgs) Handles CMDStop.Click
         LBLEnde.Text = spFM4(89) & " " & Trim(Date.Now)
@@ -227,9 +231,10 @@ L2:
         CMDWechsel.Enabled = False
         Application.DoEvents()
         If SerialPort1.IsOpen = True Then
-            RemoveHandler SerialPort1.DataReceived, AddressOf CMDStart_Click
+            RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             Pause(0.1)
             SerialPort1.Close()
+            AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
 
     End Sub

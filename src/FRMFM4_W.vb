@@ -16,9 +16,10 @@ Public Class FRMFM4_W
         FRMFM4.CMDAA.Enabled = True
 
         If SerialPort1.IsOpen Then
-            RemoveHandler SerialPort1.DataReceived, AddressOf CMDTest_Click
+            RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             Call Pause(0.1)
             SerialPort1.Close()
+            AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
 
         Me.Close()
@@ -73,11 +74,12 @@ On Error GoTo ERR_CMDTest_Click
 On Error GoTo ERR_CMDTest_Click
 
         If SerialPort1.IsOpen Then
-            RemoveHandler SerialPort1.DataReceived, AddressOf CMDTest_Click
+            RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
             Call Pause(0.1)
             System.Windows.Forms.Application.DoEvents()
 
             SerialPort1.Close()
+            AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
         End If
 
         If FRMFM4.CMBMesstyp.SelectedIndex > 0 Then
@@ -123,7 +125,8 @@ Exit Sub
 
 
 ERR_CMDTest_Click:
-        Resume Next
+        TMRWerte.Enabled = False
+        LBLMessage.Text = Err.Description
 
     End Sub
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
@@ -163,10 +166,11 @@ ERR_SerialPort1_DataReceived:
                 LBLMessage.Text = spFM4(23)
 
                 If SerialPort1.IsOpen Then
-                    RemoveHandler SerialPort1.DataReceived, AddressOf CMDTest_Click
+                    RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
 
                     Call Pause(0.1)
                     SerialPort1.Close()
+                    AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
 
                 End If
                 TMRWerte.Enabled = False
@@ -185,10 +189,11 @@ ERR_SerialPort1_DataReceived:
             LBLMessage.Text = spFM4(103)
 
             If SerialPort1.IsOpen Then
-                RemoveHandler SerialPort1.DataReceived, AddressOf CMDTest_Click
+                RemoveHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
 
                 Call Pause(0.1)
                 SerialPort1.Close()
+                AddHandler SerialPort1.DataReceived, AddressOf SerialPort1_DataReceived
 
             End If
             TMRWerte.Enabled = False

@@ -25,6 +25,22 @@ Public Class RecordingTests
     End Sub
 
     <Fact>
+    Public Sub Testen_ReportsAPortThatCannotBeOpened()
+        OnUi(Sub()
+                 StartInGerman()
+                 Dim panel As FRMFM4 = MyProject.Forms.FRMFM4
+                 panel.CMBMesstyp.Items.Add("COM9")
+                 panel.CMBMesstyp.SelectedIndex = 1
+                 panel.CMDTest.PerformClick()
+                 Dim test As FRMFM4_W = MyProject.Forms.FRMFM4_W
+                 test.CMDTest.PerformClick()
+                 Assert.NotEqual("", test.LBLMessage.Text)
+                 Assert.False(test.TMRWerte.Enabled)
+                 test.CMDZurück.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Display_ShowsValuesPeaksAndColoursSavesThemAndDisplayLadenShowsThemAgain()
         OnUi(Sub()
                  StartInGerman()
