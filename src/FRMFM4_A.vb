@@ -347,6 +347,8 @@ error_Renamed:
         End If
         Exit Sub
 error_Renamed:
+        LBLFilename.Text = ""
+        MsgBox(Err.Description)
     End Sub
 
     Sub AufzeichnungSpeichern(DateiOhneExt As String)
@@ -396,7 +398,13 @@ error_Renamed:
             FileClose(31) ' Kopfdaten schließen
             FileClose(30) ' Messwertdatei*.DAT schließen
         End If
+        Exit Sub
 error_Renamed:
+        FileClose(32) ' Zwischenspeicher schließen
+        FileClose(31) ' Kopfdaten schließen
+        FileClose(30) ' Messwertdatei*.DAT schließen
+        LBLFilename.Text = ""
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub CMDKopieren_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMDKopieren.Click
@@ -684,10 +692,11 @@ error_Renamed:
 
         Dim graphic As System.Drawing.Graphics = e.Graphics
         Dim image As Image
-        ' The page prints whatever image CopyPicture last placed on the clipboard.
+        ' The page prints whatever image CopyPicture last placed on the clipboard; without one it stays empty.
         If Clipboard.ContainsImage Then
             image = Clipboard.GetImage()
         End If
+        If image Is Nothing Then Exit Sub
 
         Dim point As Point = New Point(e.MarginBounds.Left, e.MarginBounds.Top)
         Dim rectangle As Rectangle =

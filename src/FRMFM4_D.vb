@@ -300,8 +300,10 @@ L2:
         FileClose(30)
         Exit Sub
 L0:
-        ' Closes the file on any write error; the partly written file stays on disk.
+        ' Closes the file on any write error and reports it; the partly written file stays on disk.
         FileClose(30)
+        LBLFilename.Text = ""
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub CMDKopieren_Click(sender As Object, e As EventArgs) Handles CMDKopieren.Click
@@ -320,6 +322,7 @@ L0:
         Dim formGraphics As Graphics = e.Graphics
         Dim imagePrinter As Image
         If Clipboard.ContainsImage = True Then imagePrinter = Clipboard.GetImage
+        If imagePrinter Is Nothing Then Exit Sub
         ' Drawn at the top-left margin at the image's own pixel size, without scaling.
         Dim pointPrinter As New Point(e.MarginBounds.Left, e.MarginBounds.Top)
         Dim rectPrinter As New Rectangle(pointPrinter.X, pointPrinter.Y, imagePrinter.Width, imagePrinter.Height)
