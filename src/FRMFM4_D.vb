@@ -378,6 +378,8 @@ L0:
             If Pos > 0 Then e.Graphics.DrawString(TextLine, drawFont, Drawing.Brushes.Black, 16, Pos - drawFont.Height / 2)
             Pos = Pos + 38
         Loop Until Pos > 380
+        drawFont.Dispose()
+        myPen.Dispose()
     End Sub
 
     Private Sub PicSkalaL_Paint(sender As Object, e As PaintEventArgs) Handles PicSkalaL.Paint
@@ -398,6 +400,8 @@ L0:
             If Pos > 0 Then e.Graphics.DrawString(TextLine, drawFont, Drawing.Brushes.Black, 34 - e.Graphics.MeasureString(TextLine, drawFont).Width, Pos - drawFont.Height / 2)
             Pos = Pos + 38
         Loop Until Pos > 380
+        drawFont.Dispose()
+        myPen.Dispose()
     End Sub
 
     ''' <summary>

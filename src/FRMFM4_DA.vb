@@ -74,7 +74,7 @@ Public Class FRMFM4_DA
         txt = LBLWm.Text
         txt = Replace(txt, "µW/m²", "")
         txt = Replace(txt, "mV/m", "")
-        txt = Replace(txt, spHFA3(10), "")
+        txt = Replace(txt, spFM4(10), "")
 
         Dim mystr500m As String
         If InStr(txt, "Em =") Then mystr500m = Val(Replace(txt, "Em =", ""))
@@ -134,6 +134,8 @@ Public Class FRMFM4_DA
             If ypos > 0 Then e.Graphics.DrawString(wert, fFont, Brushes.Black, 16, ypos - fFont.Height / 2)
             ypos = ypos + 38
         Loop Until ypos > 380
+        fFont.Dispose()
+        pens.Dispose()
 
     End Sub
 
@@ -159,6 +161,8 @@ Public Class FRMFM4_DA
             If ypos > 0 Then e.Graphics.DrawString(wert, fFont, Brushes.Black, 34 - e.Graphics.MeasureString(wert, fFont).Width, ypos - fFont.Height / 2)
             ypos = ypos + 38
         Loop Until ypos > 380
+        fFont.Dispose()
+        pens.Dispose()
 
     End Sub
     Sub AufzeichnungÖffnen()

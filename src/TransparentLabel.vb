@@ -10,6 +10,7 @@ Public Class TransparentLabel
         ' Draw text
         Dim b As New SolidBrush(ForeColor)
         e.Graphics.DrawString(Text, Font, b, New PointF(-1, 0))
+        b.Dispose()
     End Sub
     ''' <summary>
     ''' Left empty so whatever lies behind stays visible.

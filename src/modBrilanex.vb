@@ -370,6 +370,9 @@ L1:
         ptime = Microsoft.VisualBasic.DateAndTime.Timer + pau
         While Microsoft.VisualBasic.DateAndTime.Timer() < ptime
             System.Windows.Forms.Application.DoEvents()
+            ' Timer restarts at 0 at midnight, half a day or more below a target set before it; the
+            ' target then moves back by a day.
+            If Microsoft.VisualBasic.DateAndTime.Timer() < ptime - 43200 Then ptime = ptime - 86400
         End While
     End Sub
 

@@ -331,6 +331,10 @@ Module modFM4
             Dim sbeschr = Str(200 - ibeschr * 20)
             g.DrawLine(pen1, 0, j, 14, j)
         Next j
+        myFont.Dispose()
+        pen1.Dispose()
+        g.Dispose()
+        LGBrush1.Dispose()
     End Sub
 
     Public Sub SetColorScaleFM4_0bis5000(pic As PictureBox)
@@ -393,6 +397,10 @@ Module modFM4
             Dim sbeschr = Str(5000 - ibeschr * 500)
             g.DrawLine(pen1, 35, j, 50, j)
         Next j
+        myFont.Dispose()
+        pen1.Dispose()
+        g.Dispose()
+        LGBrush1.Dispose()
     End Sub
     '
 End Module

@@ -645,7 +645,7 @@ Module modSplash
         Dim leer As String
         Dim l As Integer
         Dim i As Integer
-        FileOpen(1, AppPath & "\Sprache\IT\HFA3.SP", OpenMode.Input)
+        FileOpen(1, AppPath & "\Sprache\SP\HFA3.SP", OpenMode.Input)
         On Error Resume Next
         Do While Not EOF(1)
             zeile = LineInput(1)
