@@ -250,6 +250,7 @@ L2:
         Dim Datei As String
         Dim Auf As String
         Dim Dat As String
+        On Error GoTo L0
 
         With SaveFileDialog1
             .FileName = ""
@@ -274,6 +275,10 @@ L2:
                 AufzeichnungSpeichern(Auf)
             End If
         End If
+        Exit Sub
+L0:
+        LBLFilename.Text = ""
+        MsgBox(Err.Description)
     End Sub
 
     Sub AufzeichnungSpeichern(DateiOhneExt As String)
