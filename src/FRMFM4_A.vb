@@ -165,7 +165,7 @@ Public Class FRMFM4_A
 
         ' Index 0 is test mode without a device; every other item is used directly as the port
         ' name. A port that cannot be opened is reported, and the recording does not start.
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
         If FRMFM4.CMBMesstyp.SelectedIndex > 0 Then                 'Sonden ab Index 1 = "COM1" 
 
             If SerialPort1.IsOpen = True Then
@@ -245,13 +245,13 @@ Public Class FRMFM4_A
         TMRDataRate.Enabled = True              'Timer_Messrate ein 
         TMRChartUpdate.Enabled = True           'Timer_Messfrequenz ein 
         Exit Sub
-error_Renamed:
+Fehler:
         MsgBox(Err.Description)
     End Sub
 
     Private Sub CMDStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMDStop.Click
         im = 0
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
         CMBAnzeige.Enabled = True
         CMBADauer.Enabled = True
         TMRDataRate.Enabled = False                         'Timer_Messrate aus 
@@ -268,7 +268,7 @@ error_Renamed:
         End If
 
 ' The label is reached on both paths, so file 30 is closed whether or not an error occurred.
-error_Renamed:
+Fehler:
         FileClose(30)  ' Messwertdatei*.DAT schließen
     End Sub
 
@@ -314,7 +314,7 @@ error_Renamed:
     End Sub
 
     Private Sub CMDSpeichern_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMDSpeichern.Click
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
         TMRChartUpdate.Enabled = False    'Timer_Messfrequenz aus
         TMRDataRate.Enabled = False       'Timer_Messrate aus
         With SaveFileDialog1
@@ -346,7 +346,7 @@ error_Renamed:
             AufzeichnungSpeichern(NULL & Strings.Left(Text5.Text, 4))
         End If
         Exit Sub
-error_Renamed:
+Fehler:
         LBLFilename.Text = ""
         MsgBox(Err.Description)
     End Sub
@@ -355,7 +355,7 @@ error_Renamed:
         FileClose(32) ' Zwischenspeicher schließen
         FileClose(31) ' Kopfdaten schließen
         FileClose(30) ' Messwertdatei*.DAT schließen
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
         Dim LineString As String
         Dim nz As Integer
         Dim Dateiname As String = DateiOhneExt & ".DAT"
@@ -399,7 +399,7 @@ error_Renamed:
             FileClose(30) ' Messwertdatei*.DAT schließen
         End If
         Exit Sub
-error_Renamed:
+Fehler:
         FileClose(32) ' Zwischenspeicher schließen
         FileClose(31) ' Kopfdaten schließen
         FileClose(30) ' Messwertdatei*.DAT schließen
@@ -439,7 +439,7 @@ error_Renamed:
 
     Private Sub TMRDataRate_Tick(sender As Object, e As EventArgs) Handles TMRDataRate.Tick
         Dim RNW As Integer
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
         If (FRMFM4.CMBMesstyp.SelectedIndex = 0) Then                     'Zum Testen ( Messgerät an RS-232 nicht verbunden )
             System.Windows.Forms.Application.DoEvents()
             'Messgerät deaktivieren und Pseudomesswerte einsetzen:
@@ -537,7 +537,7 @@ error_Renamed:
             RichTextBox1.Text = ""
         End If
         Exit Sub
-error_Renamed:
+Fehler:
         CMDStop.PerformClick()
     End Sub
 
@@ -600,7 +600,7 @@ error_Renamed:
 
     Private Sub TMRChartUpdate_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TMRChartUpdate.Tick
         'Sampling periode (s) 1000 ms
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
 
         ' Get the current time
         AktZeit = Now
@@ -661,7 +661,7 @@ error_Renamed:
         ' Triggers ViewPortChanged, which rebuilds the whole chart image.
         ChartViewer1.updateViewPort(True, False)
         Exit Sub
-error_Renamed:
+Fehler:
         CMBAnzeige.Enabled = True
         CMBADauer.Enabled = True
         TMRDataRate.Enabled = False                     'Timer_Messrate aus 
@@ -716,7 +716,7 @@ error_Renamed:
     End Sub
 
     Private Sub SerialPort1_DataReceived(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        On Error GoTo error_Renamed
+        On Error GoTo Fehler
         Dim data As String = SerialPort1.ReadLine
 
         ' ASCII decoding turns every byte above 127 into "?", so the unit strings are restored
@@ -726,7 +726,7 @@ error_Renamed:
         ' DataReceived runs on a thread-pool thread, so the text box is updated through Invoke on
         ' the UI thread.
         RichTextBox1.Invoke(New AnzDlg(AddressOf Anzeigen), New Object() {data})
-error_Renamed:
+Fehler:
     End Sub
 
     Private Delegate Sub AnzDlg(s As String)

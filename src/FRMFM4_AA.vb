@@ -25,7 +25,7 @@ Public Class FRMFM4_AA
         Me.Width = 1072
         Me.Height = 644
         Me.Text = spFM4(65)
-        On Error GoTo L0
+        On Error GoTo Fehler
 
         LBLFilename.Text = ""
         LBLMessort.Text = spFM4(42)
@@ -71,8 +71,8 @@ Public Class FRMFM4_AA
 
         LoadData()
 
-        ' Without loaded data timeStamps is Nothing; this access raises and On Error jumps to L0,
-        ' so the chart is drawn without viewport setup.
+        ' Without loaded data timeStamps is Nothing; this access raises and On Error jumps to
+        ' Fehler, so the chart is drawn without viewport setup.
         minDate = timeStamps(0)
         ' Span from first to last sample in seconds, e.g. 3600 rows one second apart give 3599.
         DateRange = timeStamps(timeStamps.Length - 1).Subtract(minDate).TotalSeconds
@@ -105,7 +105,7 @@ Public Class FRMFM4_AA
         ' This fires ViewPortChanged, which draws the chart and syncs the scroll bars; the
         ' handlers check hasFinishedInitialization, so the flag is set first.
         ChartViewer1.updateViewPort(True, True)
-L0:
+Fehler:
         ChartViewer1.MouseUsage = WinChartMouseUsage.ScrollOnDrag
 
 
@@ -144,9 +144,9 @@ L0:
         End With
     End Sub
     Sub AufzeichnungÖffnen()
-        ' Any read or conversion error jumps to L0, which keeps the rows parsed so far and closes
-        ' the file.
-        On Error GoTo L0
+        ' Any read or conversion error jumps to Fehler, which keeps the rows parsed so far and
+        ' closes the file.
+        On Error GoTo Fehler
         Dim zeile As String, zeile1 As String = ""
 
         With OpenFileDialog1
@@ -197,7 +197,7 @@ L0:
 
         zeile = LineInput(31)
         ' Lines are skipped until one containing spHFA3(58); its text from character 18 is the
-        ' sample count, which L0 then replaces by the rows actually read.
+        ' sample count, which Fehler then replaces by the rows actually read.
         Do
             zeile = LineInput(31)
         Loop While InStr(zeile, spHFA3(58)) = 0
@@ -265,7 +265,7 @@ L0:
             End With
 
         Loop
-L0:
+Fehler:
         ' A row that failed to parse is not counted.
         If Err.Number <> 0 And i > 0 Then i -= 1
         ipx = i : ipxx = i
@@ -279,7 +279,7 @@ L0:
         Dim viewPortStartDate As Date = minDate.AddSeconds(Math.Round(viewer.ViewPortLeft * DateRange))
         Dim viewPortEndDate As Date = viewPortStartDate.AddSeconds(Math.Round(viewer.ViewPortWidth * DateRange))
 
-        On Error GoTo L0
+        On Error GoTo Fehler
         ' Extract the part of the data arrays that are visible.
         Dim startIndex As Integer = Array.BinarySearch(timeStamps, viewPortStartDate)
         ' A negative result is the complement of the next larger index; stepping one back keeps
@@ -302,7 +302,7 @@ L0:
         Array.Copy(dataSeries2, startIndex, viewPortDataSeries2, 0, noOfPoints)
 
         ' 845 is the plot area width in pixels; fewer points are drawn unreduced.
-        If UBound(viewPortTimeStamps) + 1 < 845 Then GoTo line10
+        If UBound(viewPortTimeStamps) + 1 < 845 Then GoTo Zeichnen
 
         Dim m As ArrayMath = New ArrayMath(viewPortTimeStamps)
         ' Groups leave about one point per two pixels: 8450 points make groups of 20, about 422
@@ -314,8 +314,8 @@ L0:
 
         viewPortDataSeries1 = m.aggregate(viewPortDataSeries1, Chart.AggregateAvg)
         viewPortDataSeries2 = m.aggregate(viewPortDataSeries2, Chart.AggregateAvg)
-L0:
-line10:
+Fehler:
+Zeichnen:
         ' Create the chart object using the selected size
         Dim c As XYChart = New XYChart(904, 440)
         ' Set the plot area with a white background and light grey grid lines.
@@ -487,7 +487,7 @@ line10:
         Printer.Print()
     End Sub
     Private Function BinarySearch(ARR As Object, target As Object) As Object
-        On Error GoTo L0
+        On Error GoTo Fehler
         Dim middle, first, last, sgn As Long
         first = LBound(ARR)
         last = UBound(ARR)
@@ -508,7 +508,7 @@ line10:
             End Select
         End While
         Return IIf(first > last, last, first)
-L0:
+Fehler:
     End Function
     Private Sub ChartViewer1_ViewPortChanged(sender As Object, e As WinViewPortEventArgs) Handles ChartViewer1.ViewPortChanged
         Dim viewPortStartDate As Date = minDate.AddSeconds(Math.Round(ChartViewer1.ViewPortLeft * DateRange))

@@ -82,8 +82,8 @@ Public Class FRMFM4_D
         ' 2500 gives 190.
         f = 380 / fmax
         nz_FM4 = RichTextBox1.Lines.Count
-        ' Any parse or index error jumps to L0, so the log is still trimmed.
-        On Error GoTo L0
+        ' Any parse or index error jumps to Fehler, so the log is still trimmed.
+        On Error GoTo Fehler
         If nz_FM4 >= 2 Then
             If FRMFM4.CMBMesstyp.SelectedIndex = 0 Then
                 ' In simulation the newest two lines are the current pair. In meter mode the pair
@@ -145,7 +145,7 @@ Public Class FRMFM4_D
                 LBLAmCol.BackColor = FindACol(Ri, Val(LBLWmMaxA.Text) * f)
             End If
         End If
-L0:
+Fehler:
         ' Clears the log once it has more than 20 lines. nz_FM4 was counted before this tick's
         ' parsing.
         If nz_FM4 > 20 Then RichTextBox1.Text = ""
@@ -159,11 +159,11 @@ L0:
         im = 0
         nz = 0
         ' The timer is running before the port is opened. If opening fails, the handler jumps to
-        ' L2, which stops it again and shows the error.
+        ' Fehler, which stops it again and shows the error.
         TMRWerte.Enabled = True
         CMDWechsel.Enabled = True
         CMDStop.Select()
-        On Error GoTo L2
+        On Error GoTo Fehler
         ' PortName cannot be set while the port is open, so it is closed first. The 9600 baud set
         ' below replaces the designer's 2400.
         If SerialPort1.IsOpen = True Then
@@ -220,7 +220,7 @@ L0:
 
         Exit Sub
         Resume Next
-L2:
+Fehler:
         TMRWerte.Enabled = False
         CMDWechsel.Enabled = False
         MsgBox(Err.Description)
@@ -250,7 +250,7 @@ L2:
         Dim Datei As String
         Dim Auf As String
         Dim Dat As String
-        On Error GoTo L0
+        On Error GoTo Fehler
 
         With SaveFileDialog1
             .FileName = ""
@@ -276,7 +276,7 @@ L2:
             End If
         End If
         Exit Sub
-L0:
+Fehler:
         LBLFilename.Text = ""
         MsgBox(Err.Description)
     End Sub
@@ -284,7 +284,7 @@ L0:
     Sub AufzeichnungSpeichern(DateiOhneExt As String)
         Dim Datei As String
         Dim d As String
-        On Error GoTo L0
+        On Error GoTo Fehler
         Datei = DateiOhneExt & ".DSP"
         If Datei = "" Then Exit Sub
         ' File number 30 is fixed and must not be open elsewhere. The line order is the record
@@ -304,7 +304,7 @@ L0:
         d = FRMFM4.CMBMessFilter.SelectedIndex : Print(30, d & vbCrLf)
         FileClose(30)
         Exit Sub
-L0:
+Fehler:
         ' Closes the file on any write error and reports it; the partly written file stays on disk.
         FileClose(30)
         LBLFilename.Text = ""
@@ -335,7 +335,7 @@ L0:
     End Sub
     Private Sub SerialPort1_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         Dim data As String
-        On Error GoTo L0
+        On Error GoTo Fehler
         data = SerialPort1.ReadLine
         ' With ASCII encoding every byte above 127 arrives as '?', so µ and ² are put back here.
         ' The tick handler strips the units by their exact text.
@@ -344,7 +344,7 @@ L0:
         ' DataReceived runs on a worker thread, so each line is handed to the UI thread. Invoke
         ' waits until the line is shown before the next read.
         RichTextBox1.Invoke(New AnzDlg(AddressOf Anzeigen), New Object() {data})
-L0:
+Fehler:
     End Sub
 
     Private Delegate Sub AnzDlg(s As String)

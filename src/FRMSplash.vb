@@ -5,7 +5,7 @@ Public Class FRMSplash
     '*****************************************************************************************
     'Ermittelt ob die Win-Version 64bit ist (TRUE) oder 32bit (FALSE)
     Private Function Is64BitWin() As Boolean
-        On Error GoTo L0
+        On Error GoTo Fehler
         Dim objWMIService As Object
         Dim objItems As Object
         Dim objItem As Object
@@ -17,7 +17,7 @@ Public Class FRMSplash
                                         InStr(1, objItem.SystemType, "x64", vbTextCompare))
         Next
         On Error GoTo 0
-L0:
+Fehler:
         objItems = Nothing
     End Function
 

@@ -169,7 +169,7 @@ Module modBrilanex
     ''' above 255 give more digits. On an error the result is Nothing.
     ''' </summary>
     Public Function RGB2HTMLColor(ByVal R As Long, ByVal G As Long, ByVal b As Long) As String
-        On Error GoTo L0
+        On Error GoTo Fehler
         Dim hr
         Dim hg
         Dim hb
@@ -181,7 +181,7 @@ Module modBrilanex
         If Len(hb) < 2 Then hb = "0" & hb
         RGB2HTMLColor = "&H" & CStr(hr) & CStr(hg) & CStr(hb) & "&"
 
-L0:
+Fehler:
 
     End Function
     ''' <summary>
@@ -226,11 +226,11 @@ L0:
         For TX = 1 To nx
             ' Leaves TX at the first point whose xi is not below x, so segment TX-1..TX contains
             ' x.
-            If x <= xi(TX) Then GoTo L1
+            If x <= xi(TX) Then GoTo Gefunden
         Next
         ' A completed For loop leaves TX at nx + 1, which would read past the last point.
         TX = nx
-L1:
+Gefunden:
         Kons = xi(TX) - xi(TX - 1)
         Start = (x - xi(TX - 1)) / Kons
         '   */  Einzelne Interpolationsstützstelle berechnen:              */
