@@ -179,9 +179,8 @@ Public Class FRMFM4_A
 
             If SerialPort1.IsOpen = False Then
                 ' COM1 Kommunikationsparameter festlegen
-                Dim ComPortNr As String = FRMFM4.CMBMesstyp.SelectedItem
                 With SerialPort1
-                    .PortName = ComPortNr               '= "COM1"
+                    .PortName = FRMFM4.CMBMesstyp.SelectedItem  '= "COM1"
                     ' Overrides the 2400 baud set in the designer.
                     .BaudRate = 9600
                     .Parity = IO.Ports.Parity.None      'keine Prüfbits senden

@@ -152,7 +152,6 @@ Fehler:
     End Sub
 
     Private Sub CMDStart_Click(sender As Object, e As EventArgs) Handles CMDStart.Click
-        Dim Messdaten As String
         Dim Scan As String
         LBLFilename.Text = ""
         RichTextBox1.Text = ""
@@ -176,8 +175,7 @@ Fehler:
         If FRMFM4.CMBMesstyp.SelectedIndex > 0 Then
             If SerialPort1.IsOpen = False Then
                 With SerialPort1
-                    Messdaten = CType(FRMFM4.CMBMesstyp.SelectedItem, String)
-                    .PortName = Messdaten
+                    .PortName = FRMFM4.CMBMesstyp.SelectedItem
                     .BaudRate = 9600
                     .Parity = Parity.None
                     .StopBits = StopBits.One

@@ -85,13 +85,11 @@ On Error GoTo ERR_CMDTest_Click
         If FRMFM4.CMBMesstyp.SelectedIndex > 0 Then
 
             Dim strText As String
-            Dim strT As String
 
 
             If SerialPort1.IsOpen = False Then
-                strT = FRMFM4.CMBMesstyp.SelectedItem
                 With SerialPort1
-                    .PortName = strT
+                    .PortName = FRMFM4.CMBMesstyp.SelectedItem
                     .BaudRate = 9600
                     .Parity = Parity.None
                     .StopBits = StopBits.One
