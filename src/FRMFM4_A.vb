@@ -8,7 +8,6 @@ Public Class FRMFM4_A
     ''' </summary>
     Dim P, dataY1, dataY2 As Object
     Dim icheck As Boolean = True
-    Dim Wert, Wertm As Single
     ''' <summary>
     ''' Start sets it to the current time; the chart tick then advances it.
     ''' </summary>
@@ -339,8 +338,7 @@ Fehler:
             CopyPicture(PicPrinter)
             ' The JPG is written only if CopyPicture left an image on the clipboard.
             If Clipboard.ContainsImage Then
-                Dim bmp As Bitmap = Clipboard.GetImage()
-                bmp.Save(DateiPic.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
+                Clipboard.GetImage().Save(DateiPic.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
             AufzeichnungSpeichern(NULL & Strings.Left(Text5.Text, 4))
         End If
@@ -636,15 +634,11 @@ Fehler:
             dataY1 = 0.0
             dataY2 = 0.0
             If Text5.Text = "_FAW.DAT" Then
-                Wert = MesswertS
-                Wertm = MesswertSm
-                dataY1 = Wert
-                dataY2 = Wertm
+                dataY1 = MesswertS
+                dataY2 = MesswertSm
             Else
-                Wert = MesswertE
-                Wertm = MesswertEm
-                dataY1 = Wert
-                dataY2 = Wertm
+                dataY1 = MesswertE
+                dataY2 = MesswertEm
             End If
             nextDataTime = nextDataTime.AddMilliseconds(TMRDataRate.Interval)
             ShiftData(dataSeries1, dataY1)

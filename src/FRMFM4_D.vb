@@ -99,7 +99,7 @@ Public Class FRMFM4_D
                 Wert = Lastbefehl
                 LBLW.Text = Wert
                 Wert = Replace(Wert, "µW/m²", "")
-                S = CSng(Val(Replace(Wert, "S =", "")))
+                S = Val(Replace(Wert, "S =", ""))
                 ' The peak exists only as label text. After a reset to "0.00", the first value at
                 ' or above zero becomes the peak. S and E both write this same label.
                 If S >= Val(LBLWMaxA.Text) Then
@@ -113,7 +113,7 @@ Public Class FRMFM4_D
                 Wert = Scan
                 LBLWm.Text = Wert
                 Wert = Replace(Wert, "µW/m²", "")
-                Sm = CSng(Val(Replace(Wert, "Sm =", "")))
+                Sm = Val(Replace(Wert, "Sm =", ""))
                 If Sm >= Val(LBLWmMaxA.Text) Then
                     LBLWmMaxA.Text = Replace(Format(Sm, "0.00"), ",", ".")
                 End If
@@ -125,7 +125,7 @@ Public Class FRMFM4_D
                 Wert = Lastbefehl
                 LBLW.Text = Wert
                 Wert = Replace(Wert, "mV/m", "")
-                Ew = CSng(Val(Replace(Wert, "E =", "")))
+                Ew = Val(Replace(Wert, "E =", ""))
                 If Ew >= Val(LBLWMaxA.Text) Then
                     LBLWMaxA.Text = Replace(Format(Ew, "0.00"), ",", ".")
                 End If
@@ -137,7 +137,7 @@ Public Class FRMFM4_D
                 Wert = Scan
                 LBLWm.Text = Wert
                 Wert = Replace(Wert, "mV/m", "")
-                Em = CSng(Val(Replace(Wert, "Em =", "")))
+                Em = Val(Replace(Wert, "Em =", ""))
                 If Em >= Val(LBLWmMaxA.Text) Then
                     LBLWmMaxA.Text = Replace(Format(Em, "0.00"), ",", ".")
                 End If
@@ -185,7 +185,7 @@ Fehler:
                     .Open()
                 End With
             End If
-            Scan = "A" & Chr(13)
+            Scan = "A" & vbCr
             ' WriteLine adds the port's NewLine after the CR. The Wechsel handler sends its
             ' command with Write, without it.
             SerialPort1.WriteLine(Scan)
@@ -269,7 +269,7 @@ Fehler:
             CopyPicture(PicPrinter)
             ' The record is written only when the clipboard holds an image after CopyPicture.
             If Clipboard.ContainsImage Then
-                DirectCast(Clipboard.GetImage, Bitmap).Save(d1.Replace("\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Jpeg)
+                Clipboard.GetImage.Save(d1.Replace("\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Jpeg)
                 AufzeichnungSpeichern(Auf)
             End If
         End If
@@ -425,7 +425,7 @@ Fehler:
 
         If SerialPort1.IsOpen = True Then
             Dim Scan As String
-            Scan = "M" & Chr(13)
+            Scan = "M" & vbCr
             SerialPort1.Write(Scan)
 
             RichTextBox1.SelectionColor = Color.Green
