@@ -322,17 +322,15 @@ Fehler:
             .Filter = "*.DAT|*.DAT"
         End With
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-            Dim DateiOhneExt As String
-            Dim lenDateiOhneExt As Integer
-            DateiOhneExt = SaveFileDialog1.FileName ' "_FAW / _FAV 
-            lenDateiOhneExt = Len(DateiOhneExt)
+            Dim DateiGewählt As String
+            DateiGewählt = SaveFileDialog1.FileName ' "_FAW / _FAV 
             ' The quantity suffix and extension are stripped from the chosen name, and the suffix
             ' of the current quantity is added back. "Messung_FAV.DAT" recorded as S becomes
             ' "Messung_FAW.DAT" and "Messung_FAW.JPG". Replace compares case-sensitively, so
             ' ".dat" in lower case stays in the name.
-            Dim NULL As String = Replace(Replace(Replace(DateiOhneExt, "_FAW", ""), "_FAV", ""), ".DAT", "")
-            Dim DateiPic As String = NULL & Strings.Left(Text5.Text, 4) & ".JPG"
-            Dim DateiDAT As String = NULL & Strings.Left(Text5.Text, 4) & ".DAT"
+            Dim DateiStamm As String = Replace(Replace(Replace(DateiGewählt, "_FAW", ""), "_FAV", ""), ".DAT", "")
+            Dim DateiPic As String = DateiStamm & Strings.Left(Text5.Text, 4) & ".JPG"
+            Dim DateiDAT As String = DateiStamm & Strings.Left(Text5.Text, 4) & ".DAT"
             System.Windows.Forms.Application.DoEvents()
             LBLFilename.Text = DateiDAT
             CopyPicture(PicPrinter)
@@ -340,7 +338,7 @@ Fehler:
             If Clipboard.ContainsImage Then
                 Clipboard.GetImage().Save(DateiPic.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
-            AufzeichnungSpeichern(NULL & Strings.Left(Text5.Text, 4))
+            AufzeichnungSpeichern(DateiStamm & Strings.Left(Text5.Text, 4))
         End If
         Exit Sub
 Fehler:
