@@ -147,7 +147,7 @@ Fehler:
         ' Any read or conversion error jumps to Fehler, which keeps the rows parsed so far and
         ' closes the file.
         On Error GoTo Fehler
-        Dim zeile As String, zeile1 As String = ""
+        Dim zeile As String, dateiname As String = ""
 
         With OpenFileDialog1
             .FileName = ""
@@ -157,18 +157,15 @@ Fehler:
             .Filter = spHFA3(2) & " (*FAW.DAT,*FAV.DAT)|*FAW.DAT;*FAV.DAT"
         End With
         OpenFileDialog1.ShowDialog()
-        zeile1 = OpenFileDialog1.FileName
+        dateiname = OpenFileDialog1.FileName
         FileClose(31)
         ' A cancelled dialog leaves FileName empty; ipx then keeps its earlier value, 0 on first
         ' use.
-        If zeile1 = "" Then
+        If dateiname = "" Then
             Exit Sub
         End If
-        FileOpen(31, zeile1, OpenMode.Input)
-        LBLFilename.Text = zeile1
-        Dim p$()
-        p = Split(LBLFilename.Text, "\", -1, CompareMethod.Binary)
-        zeile = p(UBound(p))
+        FileOpen(31, dateiname, OpenMode.Input)
+        LBLFilename.Text = dateiname
         zeile = LineInput(31)
         ' The unit in the first header line sets the file kind; Text5 carries it to CreateChart,
         ' which picks the S/Sm or E/Em legend labels from it.
@@ -201,8 +198,8 @@ Fehler:
         Do
             zeile = LineInput(31)
         Loop While InStr(zeile, spHFA3(58)) = 0
-        Dim midiv As Integer = Val(Mid(zeile, 18, Len(zeile)))
-        ipx = midiv : ipxx = midiv
+        Dim anzahl As Integer = Val(Mid(zeile, 18, Len(zeile)))
+        ipx = anzahl : ipxx = anzahl
         zeile = LineInput(31)
         zeile = LineInput(31)
         zeile = LineInput(31)
@@ -252,7 +249,6 @@ Fehler:
             Else
                 t = Split(zeile, " ", -1, CompareMethod.Binary)
             End If
-            MessPkt(i).t = CDate(st)
             MessPkt(i).t = st
             With MessPkt(i)
                 .y1 = Val(t(1))

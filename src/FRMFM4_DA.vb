@@ -67,24 +67,24 @@ Public Class FRMFM4_DA
         txt = Replace(txt, "mV/m", "")
         txt = Replace(txt, spFM4(10), "")
 
-        Dim mystr500 As String
-        If InStr(txt, "S =") Then mystr500 = Val(Replace(txt, "S =", ""))
-        If InStr(txt, "E =") Then mystr500 = Val(Replace(txt, "E =", ""))
+        Dim wertW As Double
+        If InStr(txt, "S =") Then wertW = Val(Replace(txt, "S =", ""))
+        If InStr(txt, "E =") Then wertW = Val(Replace(txt, "E =", ""))
 
         txt = LBLWm.Text
         txt = Replace(txt, "µW/m²", "")
         txt = Replace(txt, "mV/m", "")
         txt = Replace(txt, spFM4(10), "")
 
-        Dim mystr500m As String
-        If InStr(txt, "Em =") Then mystr500m = Val(Replace(txt, "Em =", ""))
-        If InStr(txt, "Sm =") Then mystr500m = Val(Replace(txt, "Sm =", ""))
+        Dim wertWm As Double
+        If InStr(txt, "Em =") Then wertWm = Val(Replace(txt, "Em =", ""))
+        If InStr(txt, "Sm =") Then wertWm = Val(Replace(txt, "Sm =", ""))
 
         Call SetColorScaleF_0bis5000()
 
-        LBLWertCol.BackColor = FindACol(bereich, mystr500 * wert)
+        LBLWertCol.BackColor = FindACol(bereich, wertW * wert)
         LBLACol.BackColor = FindACol(bereich, Val(LBLWMaxA.Text) * wert)
-        LBLWertmCol.BackColor = FindACol(bereich, mystr500m * wert)
+        LBLWertmCol.BackColor = FindACol(bereich, wertWm * wert)
         LBLAmCol.BackColor = FindACol(bereich, Val(LBLWmMaxA.Text) * wert)
 
     End Sub
@@ -168,12 +168,10 @@ Public Class FRMFM4_DA
     Sub AufzeichnungÖffnen()
         On Error GoTo FM4Fehler1
 
+        Dim zeile As String
         Dim dateiname As String
-        Dim inhalt As String
 
-        Dim Tests() As String
-
-        inhalt = ""
+        dateiname = ""
         With OpenFileDialog1
             .FileName = ""
             .Title = spFM4(1)
@@ -182,9 +180,9 @@ Public Class FRMFM4_DA
             .Filter = spFM4(1) & " (*FDW.DSP;*FDV.DSP)|*FDW.DSP;*FDV.DSP"
             .ShowDialog()
         End With
-        inhalt = OpenFileDialog1.FileName
+        dateiname = OpenFileDialog1.FileName
 
-        If InStr(1, inhalt, "FDV") Then
+        If InStr(1, dateiname, "FDV") Then
             Text5.Text = "_FDV.DSP"
         Else
             Text5.Text = "_FDW.DSP"
@@ -193,44 +191,42 @@ Public Class FRMFM4_DA
 
         ' A cancelled dialog leaves the file name empty, so this exits before FileOpen and the
         ' labels stay blank for the colour step in Load.
-        If inhalt = "" Then Exit Sub
+        If dateiname = "" Then Exit Sub
 
-        FileOpen(31, inhalt, OpenMode.Input)
-        LBLFilename.Text = inhalt
-        Tests = Split(LBLFilename.Text, "\")
-        dateiname = Tests(UBound(Tests))
+        FileOpen(31, dateiname, OpenMode.Input)
+        LBLFilename.Text = dateiname
         ' The recording is read as fixed lines in this order: value, value m, max, max m, start,
         ' end, location, two ignored lines, then two filter indices.
-        dateiname = LineInput(31)
-        LBLW.Text = dateiname
+        zeile = LineInput(31)
+        LBLW.Text = zeile
 
-        dateiname = LineInput(31)
-        LBLWm.Text = dateiname
+        zeile = LineInput(31)
+        LBLWm.Text = zeile
 
-        dateiname = LineInput(31)
-        LBLWMaxA.Text = dateiname
-        dateiname = LineInput(31)
-        LBLWmMaxA.Text = dateiname
+        zeile = LineInput(31)
+        LBLWMaxA.Text = zeile
+        zeile = LineInput(31)
+        LBLWmMaxA.Text = zeile
 
-        dateiname = LineInput(31)
-        LBLBeginn.Text = dateiname
-        dateiname = LineInput(31)
-        LBLEnde.Text = dateiname
+        zeile = LineInput(31)
+        LBLBeginn.Text = zeile
+        zeile = LineInput(31)
+        LBLEnde.Text = zeile
 
-        dateiname = LineInput(31)
-        TXTMessort.Text = dateiname
+        zeile = LineInput(31)
+        TXTMessort.Text = zeile
 
-        dateiname = LineInput(31)
+        zeile = LineInput(31)
 
-        dateiname = LineInput(31)
+        zeile = LineInput(31)
         FRMFM4.CMBMesstyp.SelectedIndex = 0 'Messgröße
 
-        dateiname = LineInput(31)
+        zeile = LineInput(31)
         ' A non-numeric line makes CInt fail and jumps to FM4Fehler1; labels filled before that
         ' keep their values.
-        FRMFM4.CMBFilter.SelectedIndex = CInt(dateiname) 'Filter
-        dateiname = LineInput(31)
-        FRMFM4.CMBMessFilter.SelectedIndex = CInt(dateiname) 'Filter
+        FRMFM4.CMBFilter.SelectedIndex = CInt(zeile) 'Filter
+        zeile = LineInput(31)
+        FRMFM4.CMBMessFilter.SelectedIndex = CInt(zeile) 'Filter
 
         FileClose(31)
         Exit Sub
