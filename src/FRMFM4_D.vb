@@ -365,7 +365,6 @@ Fehler:
     End Sub
 
     Private Sub PicSkalaR_Paint(sender As Object, e As PaintEventArgs) Handles PicSkalaR.Paint
-        Dim myPen As Pen = New Pen(Drawing.Color.Black)      'Initializes a new instance of the Pen class that is black.
         Dim TextLine As String
         Dim i As Integer
         Dim Pos As Integer
@@ -382,11 +381,9 @@ Fehler:
             Pos = Pos + 38
         Loop Until Pos > 380
         drawFont.Dispose()
-        myPen.Dispose()
     End Sub
 
     Private Sub PicSkalaL_Paint(sender As Object, e As PaintEventArgs) Handles PicSkalaL.Paint
-        Dim myPen As Pen = New Pen(Drawing.Color.Black)      'Initializes a new instance of the Pen class that is black.
         Dim TextLine As String
         Dim i As Integer
         Dim Pos As Integer
@@ -404,7 +401,6 @@ Fehler:
             Pos = Pos + 38
         Loop Until Pos > 380
         drawFont.Dispose()
-        myPen.Dispose()
     End Sub
 
     ''' <summary>

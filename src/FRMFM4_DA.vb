@@ -115,8 +115,6 @@ Public Class FRMFM4_DA
 
         Dim wert As String
         Dim ypos As Integer
-        Dim pens As Pen
-        pens = New Pen(Color.Black)
         Dim fFont As Font
         fFont = New System.Drawing.Font("MS Sans Serif", 7.5!, FontStyle.Regular)
 
@@ -135,7 +133,6 @@ Public Class FRMFM4_DA
             ypos = ypos + 38
         Loop Until ypos > 380
         fFont.Dispose()
-        pens.Dispose()
 
     End Sub
 
@@ -143,8 +140,6 @@ Public Class FRMFM4_DA
 
         Dim wert As String
         Dim ypos As Integer
-        Dim pens As Pen
-        pens = New Pen(Color.Black)
         Dim fFont As Font
         fFont = New System.Drawing.Font("MS Sans Serif", 7.5!, FontStyle.Regular)
 
@@ -162,7 +157,6 @@ Public Class FRMFM4_DA
             ypos = ypos + 38
         Loop Until ypos > 380
         fFont.Dispose()
-        pens.Dispose()
 
     End Sub
     Sub AufzeichnungÖffnen()

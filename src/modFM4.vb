@@ -320,7 +320,6 @@ Module modFM4
 
         Dim j, ibeschr As Integer
         Dim pen1 As Pen = New Pen(Color.Black)
-        Dim myFont As New Font("MS Sans Serif", 7.5, FontStyle.Regular)
         ibeschr = -1
         ' j takes 0, 38, … 380, giving 11 ticks. Tick rows are fixed pixels and do not depend on
         ' pic.Height, while the bar spans pic.Height - 10.
@@ -331,7 +330,6 @@ Module modFM4
             Dim sbeschr = Str(200 - ibeschr * 20)
             g.DrawLine(pen1, 0, j, 14, j)
         Next j
-        myFont.Dispose()
         pen1.Dispose()
         g.Dispose()
         LGBrush1.Dispose()
@@ -389,7 +387,6 @@ Module modFM4
 
         Dim j, ibeschr As Integer
         Dim pen1 As Pen = New Pen(Color.Black)
-        Dim myFont As New Font("MS Sans Serif", 7.5, FontStyle.Regular)
         ibeschr = -1
         For j = 0 To 380 Step 38 '10 Unterteilungen
             ibeschr = ibeschr + 1
@@ -397,7 +394,6 @@ Module modFM4
             Dim sbeschr = Str(5000 - ibeschr * 500)
             g.DrawLine(pen1, 35, j, 50, j)
         Next j
-        myFont.Dispose()
         pen1.Dispose()
         g.Dispose()
         LGBrush1.Dispose()
