@@ -153,16 +153,10 @@ Module modBrilanex
     ''' 64.
     ''' </summary>
     Public Sub HEXCOL2RGB(ByVal i As Integer, ByVal hexcolor As String)
-        Dim myr As String
-        Dim myg As String
-        Dim myb As String
         '   Color aus Hexa-Format nach Float-Array
-        myr = Val("&H" & Mid(hexcolor, 5, 2))
-        myg = Val("&H" & Mid(hexcolor, 7, 2))
-        myb = Val("&H" & Mid(hexcolor, 9, 2))
-        fcolr(i) = myr
-        fcolg(i) = myg
-        fcolb(i) = myb
+        fcolr(i) = Val("&H" & Mid(hexcolor, 5, 2))
+        fcolg(i) = Val("&H" & Mid(hexcolor, 7, 2))
+        fcolb(i) = Val("&H" & Mid(hexcolor, 9, 2))
     End Sub
     ''' <summary>
     ''' Each part is padded to two hex digits, so (255, 8, 0) gives "&amp;HFF0800&amp;". Values
@@ -179,7 +173,7 @@ Module modBrilanex
         If Len(hg) < 2 Then hg = "0" & hg
         hb = Hex(b)
         If Len(hb) < 2 Then hb = "0" & hb
-        RGB2HTMLColor = "&H" & CStr(hr) & CStr(hg) & CStr(hb) & "&"
+        RGB2HTMLColor = "&H" & hr & hg & hb & "&"
 
 Fehler:
 
