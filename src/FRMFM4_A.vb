@@ -6,7 +6,7 @@ Public Class FRMFM4_A
     ''' dataY1 and dataY2 keep their values between ticks; the row written to the temp file depends
     ''' on this.
     ''' </summary>
-    Dim P, dataY1, dataY2 As Object
+    Dim dataY1, dataY2 As Object
     Dim icheck As Boolean = True
     ''' <summary>
     ''' Start sets it to the current time; the chart tick then advances it.
@@ -628,7 +628,6 @@ Fehler:
         ' One sample is pushed per elapsed interval, all carrying the current values, so late
         ' ticks do not stretch the time axis. Start sets nextDataTime to the start time.
         While (nextDataTime < DateTime.Now)
-            P = nextDateTime - Int(nextDateTime / (30 * 60)) * (30 * 60)
             dataY1 = 0.0
             dataY2 = 0.0
             If Text5.Text = "_FAW.DAT" Then
